@@ -23,7 +23,7 @@ Public Class UI
                     ' Each row becomes one line, "description|user|password", encrypted on its own
                     ' with the decrypted entrycode as key, so entrycode must be set before
                     ' closing.
-                    file_writer.WriteLine(aes_functions.AES_Encrypt(info, aes_functions.AES_Decrypt(entrycode, "ENTRY_KEY_PLACEHOLDER")))
+                    file_writer.WriteLine(aes_functions.AES_Encrypt(info, aes_functions.AES_Decrypt(entrycode, "MASTER_KEY_PLACEHOLDER")))
                 Next
                 file_writer.Close()
             Catch ex As Exception
