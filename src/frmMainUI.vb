@@ -37,7 +37,7 @@ Public Class frmMainUI
     End Sub
 
     Private Sub RemoveToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RemoveToolStripMenuItem.Click
-        For Each i As ListViewItem In ListView1.Items
+        For Each i As ListViewItem In ListView1.Items.Cast(Of ListViewItem).ToList()
             If i.Selected = True Then
                 i.Remove()
             End If
