@@ -24,7 +24,7 @@ Public Class PaultTests
         File.WriteAllLines(list_file, {"line one", "line two"})
         forms.UI.Show()
         Dim screen As Form = forms.UI.MdiChildren.Single()
-        Assert.IsType(Of Global.Pault.frmEnterPassword)(screen)
+        Assert.IsType(Of frmEnterPassword)(screen)
         Assert.Equal(DockStyle.Fill, screen.Dock)
         Assert.Equal({"line one", "line two"}, forms.UI.encrypted_pass_list)
     End Sub
@@ -63,7 +63,7 @@ Public Class PaultTests
         forms.UI.Show()
         unlock("master")
         Dim shown = modals(Sub() forms.frmMainUI.AddNewToolStripMenuItem.PerformClick(),
-                           Sub(dialog As Global.Pault.frmAddPassword)
+                           Sub(dialog As frmAddPassword)
                                fill(dialog, "mail", "", "pw")
                                dialog.Button1.PerformClick()
                                fill(dialog, "mail", "b|ob", "pw")
@@ -74,7 +74,7 @@ Public Class PaultTests
         Assert.Empty(rows())
 
         shown = modals(Sub() forms.frmMainUI.AddNewToolStripMenuItem.PerformClick(),
-                       Sub(dialog As Global.Pault.frmAddPassword)
+                       Sub(dialog As frmAddPassword)
                            fill(dialog, "mail", "bob", "p|w")
                            dialog.Button1.PerformClick()
                        End Sub)
@@ -101,7 +101,7 @@ Public Class PaultTests
         forms.UI.Show()
         unlock("old master")
         modals(Sub() forms.frmMainUI.ChangeMasterToolStripMenuItem.PerformClick(),
-               Sub(dialog As Global.Pault.frmNewPassword)
+               Sub(dialog As frmNewPassword)
                    dialog.TextBox1.Text = "new master"
                    dialog.Button1.PerformClick()
                End Sub)
@@ -171,7 +171,7 @@ Public Class PaultTests
     ' Types the password into the enter-password screen and clicks its button; gives back
     ' the message boxes shown.
     Private Function unlock(password As String) As List(Of String)
-        Dim screen = forms.UI.MdiChildren.OfType(Of Global.Pault.frmEnterPassword).Single()
+        Dim screen = forms.UI.MdiChildren.OfType(Of frmEnterPassword).Single()
         screen.TextBox1.Text = password
         Return modals(Sub() screen.Button1.PerformClick())
     End Function
@@ -181,7 +181,7 @@ Public Class PaultTests
             .Select(Function(item) String.Join("|", item.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(field) field.Text))).ToList()
     End Function
 
-    Private Sub fill(dialog As Global.Pault.frmAddPassword, desc As String, user As String, pass As String)
+    Private Sub fill(dialog As frmAddPassword, desc As String, user As String, pass As String)
         dialog.TextBox1.Text = desc
         dialog.TextBox2.Text = user
         dialog.TextBox3.Text = pass
