@@ -10,10 +10,9 @@ Public Class UI
     Private Sub UI_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If frmMainUI.ListView1.Items.Count > 0 Then
             Try
-                ' Deleting first makes AppendText start an empty file holding only the current
-                ' rows.
-                File.Delete(password_list)
-                Dim file_writer As TextWriter = File.AppendText(password_list)
+                ' The current rows go to a new file, which takes the list's place only once it
+                ' is whole, so a failed save leaves the old list as it was.
+                Dim file_writer As TextWriter = File.CreateText(password_list & ".new")
                 Dim desc As String, user As String, pwrd As String, info As String
                 For Each rec As ListViewItem In frmMainUI.ListView1.Items
                     desc = rec.SubItems.Item(0).Text
@@ -26,7 +25,10 @@ Public Class UI
                     file_writer.WriteLine(aes_functions.AES_Encrypt(info, aes_functions.AES_Decrypt(entrycode, "MASTER_KEY_PLACEHOLDER")))
                 Next
                 file_writer.Close()
+                File.Delete(password_list)
+                File.Move(password_list & ".new", password_list)
             Catch ex As Exception
+                MessageBox.Show("Your password list could not be saved: " & ex.Message)
                 End
             End Try
         Else
