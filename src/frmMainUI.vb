@@ -58,8 +58,8 @@ Public Class frmMainUI
     Private Sub BackupPasswordsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BackupPasswordsToolStripMenuItem.Click
         Dim savefile As New SaveFileDialog()
         savefile.Filter = "Password List (*.list)|*.list"
-        savefile.DefaultExt = ".pwrd"
-        savefile.FilterIndex = 2
+        savefile.DefaultExt = ".list"
+        savefile.FilterIndex = 1
         savefile.RestoreDirectory = True
         If savefile.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Try
@@ -71,6 +71,7 @@ Public Class frmMainUI
                     MessageBox.Show("You must restart Pault to commit the changes to your password list.")
                 End If
             Catch ex As Exception
+                MessageBox.Show("The backup could not be made: " & ex.Message)
             End Try
         End If
 
