@@ -46,19 +46,17 @@ Public Class UI
     End Sub
 
 
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub UI_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim frmEntercode As New frmEnterPassword
         frmEntercode.MdiParent = Me
         frmEntercode.Dock = DockStyle.Fill
         ' Show does not wait, so records load before any code is entered.
         frmEntercode.Show()
         If File.Exists(password_list) Then
-            Dim encrypted_string As String
             Try
-                Dim pass_list_reader As New StreamReader(CurrentDirectory & "\pwrds.list")
+                Dim pass_list_reader As New StreamReader(password_list)
                 While pass_list_reader.Peek() > -1
-                    encrypted_string = pass_list_reader.ReadLine.ToString
-                    encrypted_pass_list.Add(encrypted_string)
+                    encrypted_pass_list.Add(pass_list_reader.ReadLine)
                 End While
                 pass_list_reader.Close()
             Catch ex As Exception
