@@ -5,7 +5,7 @@ Public Class frmNewPassword
         ' master password.
         TextBox1.Text = TextBox1.Text.Trim
 
-        If TextBox1.Text = "" Or TextBox1.Text = "" Then
+        If TextBox1.Text = "" Then
             MessageBox.Show("You must enter a password.")
             Exit Sub
         End If
