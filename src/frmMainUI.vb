@@ -14,7 +14,7 @@ Public Class frmMainUI
             ' The password is everything after the second "|", so it may itself contain "|".
             tempArray(2) = tempArray(1).Remove(0, tempArray(1).IndexOf("|") + 1)
             tempArray(1) = tempArray(1).Replace("|" & tempArray(2), "")
-            listItem = New ListViewItem((tempArray))
+            listItem = New ListViewItem(tempArray)
             Me.ListView1.Items.Add(listItem)
         Next
     End Sub
@@ -28,7 +28,7 @@ Public Class frmMainUI
         tempArray(0) = desc
         tempArray(1) = user
         tempArray(2) = pass
-        listItem = New ListViewItem((tempArray))
+        listItem = New ListViewItem(tempArray)
         Me.ListView1.Items.Add(listItem)
     End Sub
 
@@ -65,8 +65,8 @@ Public Class frmMainUI
             Try
                 ' The list file in the current directory is copied as it is on disk. If it does
                 ' not exist yet, nothing is copied.
-                If File.Exists(Environment.CurrentDirectory & "\pwrds.list") Then
-                    File.Copy(Environment.CurrentDirectory & "\pwrds.list", savefile.FileName, True)
+                If File.Exists(UI.password_list) Then
+                    File.Copy(UI.password_list, savefile.FileName, True)
                 Else
                     MessageBox.Show("You must restart Pault to commit the changes to your password list.")
                 End If
